@@ -28,10 +28,9 @@ Friend Class ModalAnswerer
             Exit Sub
         End Try
         For Each f As Form In forms
-            If f Is Nothing OrElse Not f.Modal OrElse answered.Contains(f) Then Continue For
+            If f Is Nothing OrElse Not f.Modal OrElse (answered.Contains(f) AndAlso Not late) Then Continue For
             If TypeOf f Is Form2 AndAlso Not late Then Continue For
-            answered.Add(f)
-            Seen.Add(f.GetType().Name & ":" & f.Text)
+            If answered.Add(f) Then Seen.Add(f.GetType().Name & ":" & f.Text)
             Dim form As Form = f
             If form.GetType().Name = "MessageBoxForm" OrElse handler Is Nothing OrElse late Then
                 form.BeginInvoke(New MethodInvoker(Sub() form.DialogResult = DialogResult.OK))
