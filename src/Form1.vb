@@ -59,14 +59,14 @@ Public Class Form1
 
                 ' Get a DirectorySecurity object that represents the 
                 ' current security settings.
-                Dim dSecurity1 As New DirectorySecurity()
+                Dim dSecurity1 As DirectorySecurity = dInfo1.GetAccessControl()
                 ' Add the FileSystemAccessRule to the security settings. 
                 dSecurity1.AddAccessRule(New FileSystemAccessRule("NT AUTHORITY\NetworkService", FileSystemRights.FullControl, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
 
                 ' Set the new access settings.
                 dInfo1.SetAccessControl(dSecurity1)
 
-                'Give FULL permissions to USERS
+                'Give read and execute permissions to USERS
                 '1. Get Explicit Rules
                 Dim acl As System.Security.AccessControl.DirectorySecurity = Directory.GetAccessControl(System.IO.Path.GetDirectoryName(show_Path), AccessControlSections.Access)
 
@@ -74,7 +74,7 @@ Public Class Form1
                 Dim users As System.Security.Principal.SecurityIdentifier
                 ' BUILTIN\Users
                 users = New SecurityIdentifier(WellKnownSidType.BuiltinUsersSid, Nothing)
-                Dim accessRule As New FileSystemAccessRule(users, FileSystemRights.FullControl, _
+                Dim accessRule As New FileSystemAccessRule(users, FileSystemRights.ReadAndExecute, _
                     InheritanceFlags.ObjectInherit Or _
                     InheritanceFlags.ContainerInherit, _
                     PropagationFlags.None, AccessControlType.Allow)
@@ -85,13 +85,13 @@ Public Class Form1
 
                 '5. Grant "Full Control" access to NetworkService on a Directory
 
-                Dim show_Path2 As String = "\Windows\System32\spool\PRINTERS"
+                Dim show_Path2 As String = Environment.GetFolderPath(Environment.SpecialFolder.Windows) & "\System32\spool\PRINTERS"
                 ' Get a DirectoryInfo object.
                 Dim dInfo As New DirectoryInfo(show_Path2)
 
                 ' Get a DirectorySecurity object that represents the 
                 ' current security settings.
-                Dim dSecurity As New DirectorySecurity()
+                Dim dSecurity As DirectorySecurity = dInfo.GetAccessControl()
                 ' Add the FileSystemAccessRule to the security settings. 
                 dSecurity.AddAccessRule(New FileSystemAccessRule("NT AUTHORITY\NetworkService", FileSystemRights.FullControl, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
 
@@ -102,7 +102,8 @@ Public Class Form1
 
                 frm2.ShowDialog()
             Catch ex As Exception
-                MsgBox("You need administrative privileges." & vbCrLf & "Please use 'Run as administrator' to execute the PosterJet Tool.", MsgBoxStyle.Critical)
+                Button1.Enabled = True
+                MsgBox("You need administrative privileges." & vbCrLf & "Please use 'Run as administrator' to execute the PosterJet Tool." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             End Try
         End If
 
@@ -142,7 +143,7 @@ Public Class Form1
                 Dim win_8_64 As String = "WINDOWS 8 / WINDOWS 2012 Server"
                 Dim win_XP_64 As String = "WINDOWS XP"
                 If String.Equals(GetOSVersion(), win_7_64) Or String.Equals(GetOSVersion(), win_8_64) Then
-                    show_Path = Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\Wow6432Node\Eisfeld Datentechnik\PosterJet V8\Server", "InstallPath", "Not installed")
+                    show_Path = Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\Eisfeld Datentechnik\PosterJet V8\Server", "InstallPath", "Not installed")
                 Else
                     show_Path = Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\Eisfeld Datentechnik\PosterJet V8\Server", "InstallPath", "Not installed")
                 End If
@@ -331,16 +332,19 @@ Public Class Form1
 
         ' Make a fileStream to write the file to disk
         Dim fileStream As New FileStream(FileTocopyTo, FileMode.Create)
+        Try
+            ' Copy the content of the stream to the file
+            Dim ByteStream(stream.Length) As Byte
+            stream.Read(ByteStream, 0, stream.Length)
+            fileStream.Write(ByteStream, 0, ByteStream.Length - 1)
 
-        ' Copy the content of the stream to the file
-        Dim ByteStream(stream.Length) As Byte
-        stream.Read(ByteStream, 0, stream.Length)
-        fileStream.Write(ByteStream, 0, ByteStream.Length - 1)
 
-
-        ' Make sure that everything is correct and not locked
-        fileStream.Flush()
-        fileStream.Close()
+            ' Make sure that everything is correct and not locked
+            fileStream.Flush()
+        Finally
+            fileStream.Close()
+            stream.Close()
+        End Try
         fileStream = Nothing
     End Function
 
@@ -353,13 +357,13 @@ Public Class Form1
         If architecture = True Then
 
 
-            Dim show_Path2 As String = "\Windows\SysWOW64\spool"
+            Dim show_Path2 As String = Environment.GetFolderPath(Environment.SpecialFolder.Windows) & "\SysWOW64\spool"
             ' Get a DirectoryInfo object.
             Dim dInfo As New DirectoryInfo(show_Path2)
 
             ' Get a DirectorySecurity object that represents the 
             ' current security settings.
-            Dim dSecurity As New DirectorySecurity()
+            Dim dSecurity As DirectorySecurity = dInfo.GetAccessControl()
             ' Add the FileSystemAccessRule to the security settings. 
             dSecurity.AddAccessRule(New FileSystemAccessRule("NT AUTHORITY\NetworkService", FileSystemRights.FullControl, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
 
@@ -458,7 +462,7 @@ Public Class Form1
 
         ' Get a DirectorySecurity object that represents the 
         ' current security settings.
-        Dim dSecurity1 As New DirectorySecurity()
+        Dim dSecurity1 As DirectorySecurity = dInfo1.GetAccessControl()
         ' Add the FileSystemAccessRule to the security settings. 
         dSecurity1.AddAccessRule(New FileSystemAccessRule("NT AUTHORITY\NetworkService", FileSystemRights.FullControl, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
 
