@@ -53,9 +53,8 @@ Public Class Form1
                 ' Close the key.
                 regKey.Close()
 
-                Dim show_Path1 = show_Path
                 ' Get a DirectoryInfo object.
-                Dim dInfo1 As New DirectoryInfo(show_Path1)
+                Dim dInfo1 As New DirectoryInfo(show_Path)
 
                 ' Get a DirectorySecurity object that represents the 
                 ' current security settings.
@@ -456,9 +455,8 @@ Public Class Form1
 
     Private Sub BackgroundWorker3_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
 
-        Dim show_Path1 = show_Path
         ' Get a DirectoryInfo object.
-        Dim dInfo1 As New DirectoryInfo(show_Path1)
+        Dim dInfo1 As New DirectoryInfo(show_Path)
 
         ' Get a DirectorySecurity object that represents the 
         ' current security settings.
